@@ -1,13 +1,18 @@
 Imports Miridor.Vat.Vies
 
 Public Class CheckVatServiceTests
-    <Fact(Timeout:=10000)>
-    Public Async Function CheckVatAsync_RaisesCompletedWithTheResponse() As Task
+    ''' <summary>Makes the calls on a new client and waits for the checkVatCompleted event they raise.</summary>
+    Private Shared Function CheckVatCompleted(calls As Action(Of checkVatService)) As Task(Of checkVatCompletedEventArgs)
         Dim service As New checkVatService
         Dim completed As New TaskCompletionSource(Of checkVatCompletedEventArgs)
         AddHandler service.checkVatCompleted, Sub(sender, e) completed.SetResult(e)
-        service.checkVatAsync("nl", "854502130B01", "state")
-        Dim args = Await completed.Task
+        calls(service)
+        Return completed.Task
+    End Function
+
+    <Fact(Timeout:=10000)>
+    Public Async Function CheckVatAsync_RaisesCompletedWithTheResponse() As Task
+        Dim args = Await CheckVatCompleted(Sub(service) service.checkVatAsync("nl", "854502130B01", "state"))
         Assert.Equal("state", args.UserState)
         Assert.Equal(Date.Today, args.Result)
         Assert.Equal("NL", args.countryCode)
@@ -19,23 +24,17 @@ Public Class CheckVatServiceTests
 
     <Fact(Timeout:=10000)>
     Public Async Function CheckVatAsync_ReportsAFaultAsTheError() As Task
-        Dim service As New checkVatService
-        Dim completed As New TaskCompletionSource(Of checkVatCompletedEventArgs)
-        AddHandler service.checkVatCompleted, Sub(sender, e) completed.SetResult(e)
-        service.checkVatAsync("XX", "123456789")
-        Dim args = Await completed.Task
+        Dim args = Await CheckVatCompleted(Sub(service) service.checkVatAsync("XX", "123456789"))
         Assert.Equal("INVALID_INPUT", Assert.IsType(Of SoapException)(args.Error).Message)
         Assert.Throws(Of Reflection.TargetInvocationException)(Function() args.valid)
     End Function
 
     <Fact(Timeout:=10000)>
     Public Async Function CancelAsync_ReportsTheCallCancelled() As Task
-        Dim service As New checkVatService
-        Dim completed As New TaskCompletionSource(Of checkVatCompletedEventArgs)
-        AddHandler service.checkVatCompleted, Sub(sender, e) completed.SetResult(e)
-        service.checkVatAsync("DE", "123456789", "cancelled")
-        service.CancelAsync("cancelled")
-        Dim args = Await completed.Task
+        Dim args = Await CheckVatCompleted(Sub(service)
+                                               service.checkVatAsync("DE", "123456789", "cancelled")
+                                               service.CancelAsync("cancelled")
+                                           End Sub)
         Assert.True(args.Cancelled)
         Assert.Throws(Of InvalidOperationException)(Function() args.Result)
     End Function
