@@ -2,17 +2,18 @@ Imports Miridor.Vat.Vies
 
 Public Class CheckVatServiceTests
     ''' <summary>Makes the calls on a new client and waits for the checkVatCompleted event they raise.</summary>
-    Private Shared Function CheckVatCompleted(calls As Action(Of checkVatService)) As Task(Of checkVatCompletedEventArgs)
+    Private Shared Function CheckVatCompleted(calls As Action(Of checkVatService)) As checkVatCompletedEventArgs
         Dim service As New checkVatService
         Dim completed As New TaskCompletionSource(Of checkVatCompletedEventArgs)
         AddHandler service.checkVatCompleted, Sub(sender, e) completed.SetResult(e)
         calls(service)
-        Return completed.Task
+        Assert.True(completed.Task.Wait(10000))
+        Return completed.Task.Result
     End Function
 
-    <Fact(Timeout:=10000)>
-    Public Async Function CheckVatAsync_RaisesCompletedWithTheResponse() As Task
-        Dim args = Await CheckVatCompleted(Sub(service) service.checkVatAsync("nl", "854502130B01", "state"))
+    <Fact>
+    Public Sub CheckVatAsync_RaisesCompletedWithTheResponse()
+        Dim args = CheckVatCompleted(Sub(service) service.checkVatAsync("nl", "854502130B01", "state"))
         Assert.Equal("state", args.UserState)
         Assert.Equal(Date.Today, args.Result)
         Assert.Equal("NL", args.countryCode)
@@ -20,24 +21,24 @@ Public Class CheckVatServiceTests
         Assert.True(args.valid)
         Assert.Equal("Voorbeeld Levering B.V.", args.name)
         Assert.Equal("Kerkstraat 12, 1017 GA Amsterdam", args.address)
-    End Function
+    End Sub
 
-    <Fact(Timeout:=10000)>
-    Public Async Function CheckVatAsync_ReportsAFaultAsTheError() As Task
-        Dim args = Await CheckVatCompleted(Sub(service) service.checkVatAsync("XX", "123456789"))
+    <Fact>
+    Public Sub CheckVatAsync_ReportsAFaultAsTheError()
+        Dim args = CheckVatCompleted(Sub(service) service.checkVatAsync("XX", "123456789"))
         Assert.Equal("INVALID_INPUT", Assert.IsType(Of SoapException)(args.Error).Message)
         Assert.Throws(Of Reflection.TargetInvocationException)(Function() args.valid)
-    End Function
+    End Sub
 
-    <Fact(Timeout:=10000)>
-    Public Async Function CancelAsync_ReportsTheCallCancelled() As Task
-        Dim args = Await CheckVatCompleted(Sub(service)
-                                               service.checkVatAsync("DE", "123456789", "cancelled")
-                                               service.CancelAsync("cancelled")
-                                           End Sub)
+    <Fact>
+    Public Sub CancelAsync_ReportsTheCallCancelled()
+        Dim args = CheckVatCompleted(Sub(service)
+                                         service.checkVatAsync("DE", "123456789", "cancelled")
+                                         service.CancelAsync("cancelled")
+                                     End Sub)
         Assert.True(args.Cancelled)
         Assert.Throws(Of InvalidOperationException)(Function() args.Result)
-    End Function
+    End Sub
 
     <Fact>
     Public Sub CheckVatApprox_MatchesTheDetailsGiven()
@@ -62,13 +63,14 @@ Public Class CheckVatServiceTests
         Assert.False(String.IsNullOrEmpty(requestIdentifier))
     End Sub
 
-    <Fact(Timeout:=10000)>
-    Public Async Function CheckVatApproxAsync_RaisesCompletedWithTheResponse() As Task
+    <Fact>
+    Public Sub CheckVatApproxAsync_RaisesCompletedWithTheResponse()
         Dim service As New checkVatService
         Dim completed As New TaskCompletionSource(Of checkVatApproxCompletedEventArgs)
         AddHandler service.checkVatApproxCompleted, Sub(sender, e) completed.SetResult(e)
         service.checkVatApproxAsync("el", "094014201", Nothing, "AE", Nothing, "99999", "athina", Nothing, Nothing)
-        Dim args = Await completed.Task
+        Assert.True(completed.Task.Wait(10000))
+        Dim args = completed.Task.Result
         Assert.Equal(Date.Today, args.Result)
         Assert.Equal("EL", args.countryCode)
         Assert.True(args.valid)
@@ -83,7 +85,7 @@ Public Class CheckVatServiceTests
         Assert.True(args.traderCityMatchSpecified)
         Assert.Equal(matchCode.Item1, args.traderCityMatch)
         Assert.Null(args.requestIdentifier)
-    End Function
+    End Sub
 
     <Fact>
     Public Sub Url_DropsDefaultCredentialsOnLeavingLocalhostUnlessSetExplicitly()
