@@ -41,31 +41,25 @@ Module Program
         Dim trader As String() = Nothing
         Register.TryGetValue(countryCode & vatNumber, trader)
         Dim content As XElement
+        Dim echoed = {New XElement(Types + "countryCode", countryCode), New XElement(Types + "vatNumber", vatNumber),
+            New XElement(Types + "requestDate", Date.Today.ToString("yyyy-MM-dd")), New XElement(Types + "valid", trader IsNot Nothing)}
         If Not MemberStates.Contains(countryCode) OrElse Not Regex.IsMatch(vatNumber, "^[A-Za-z0-9]{2,12}$") Then
             content = Fault("INVALID_INPUT")
         ElseIf request.Name.LocalName = "checkVat" Then
-            content = New XElement(Types + "checkVatResponse",
-                New XElement(Types + "countryCode", countryCode),
-                New XElement(Types + "vatNumber", vatNumber),
-                New XElement(Types + "requestDate", Date.Today.ToString("yyyy-MM-dd")),
-                New XElement(Types + "valid", trader IsNot Nothing),
+            content = New XElement(Types + "checkVatResponse", echoed,
                 New XElement(Types + "name", If(trader Is Nothing, "---", trader(2))),
                 New XElement(Types + "address", If(trader Is Nothing, "---", Address(trader))))
         ElseIf requester <> "" AndAlso Not Register.ContainsKey(requester) Then
             content = Fault("INVALID_REQUESTER_INFO")
         Else
-            Dim detail = Function(name As String, index As Integer) If(trader Is Nothing, Nothing, New XElement(Types + name, trader(index)))
-            Dim match = Function(name As String, index As Integer) If(trader Is Nothing OrElse value(name) = "", Nothing,
+            Dim detail = Function(name As String, index As Integer) New XElement(Types + name, trader(index))
+            Dim match = Function(name As String, index As Integer) If(value(name) = "", Nothing,
                 New XElement(Types + (name & "Match"), If(String.Equals(value(name), trader(index).Trim(), StringComparison.OrdinalIgnoreCase), "1", "2")))
-            content = New XElement(Types + "checkVatApproxResponse",
-                New XElement(Types + "countryCode", countryCode),
-                New XElement(Types + "vatNumber", vatNumber),
-                New XElement(Types + "requestDate", Date.Today.ToString("yyyy-MM-dd")),
-                New XElement(Types + "valid", trader IsNot Nothing),
-                detail("traderName", 2), detail("traderCompanyType", 3),
-                If(trader Is Nothing, Nothing, New XElement(Types + "traderAddress", Address(trader))),
-                detail("traderStreet", 4), detail("traderPostcode", 5), detail("traderCity", 6),
-                match("traderName", 2), match("traderCompanyType", 3), match("traderStreet", 4), match("traderPostcode", 5), match("traderCity", 6),
+            content = New XElement(Types + "checkVatApproxResponse", echoed,
+                If(trader Is Nothing, Nothing, {
+                    detail("traderName", 2), detail("traderCompanyType", 3), New XElement(Types + "traderAddress", Address(trader)),
+                    detail("traderStreet", 4), detail("traderPostcode", 5), detail("traderCity", 6),
+                    match("traderName", 2), match("traderCompanyType", 3), match("traderStreet", 4), match("traderPostcode", 5), match("traderCity", 6)}),
                 If(requester = "", Nothing, New XElement(Types + "requestIdentifier", Guid.NewGuid().ToString("N").ToUpperInvariant())))
         End If
         Dim envelope As New XElement(Soap + "Envelope", New XAttribute(XNamespace.Xmlns + "soap", Soap.NamespaceName), New XElement(Soap + "Body", content))
